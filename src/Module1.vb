@@ -1,5 +1,6 @@
 Module Module1
-    Public Declare Auto Function sndPlaySound Lib "WINMM.DLL" Alias "sndPlaySound" (ByVal FileName As String, ByVal Options As Integer) As Integer
+    ' LPTStr passes the name as a plain pointer, so vbNullString arrives as NULL on every runtime.
+    Public Declare Auto Function sndPlaySound Lib "WINMM.DLL" Alias "sndPlaySound" (<MarshalAs(UnmanagedType.LPTStr)> ByVal FileName As String, ByVal Options As Integer) As Integer
 
     Private Const SND_SYNC As Long = 0
     Private Const SND_ASYNC As Long = 1
