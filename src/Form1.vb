@@ -28,6 +28,8 @@ Partial Public Class Form1
         'Menu -- exit
         NotifyIcon1.Visible = False
         ' The tray icon is hidden first so it does not linger in the tray after exit.
+        ' Disposed, a once opened Options window can't cancel the exit from Form1_Closing.
+        Me.Dispose()
         System.Windows.Forms.Application.Exit()
     End Sub
     ' -- ' --
