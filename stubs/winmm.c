@@ -5,7 +5,6 @@
 #include <stdio.h>
 #include <stdlib.h>
 
-#define SND_ASYNC 1
 #define SND_LOOP 8
 
 int sndPlaySound(const char *name, int options)
