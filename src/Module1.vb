@@ -25,7 +25,7 @@ Module Module1
 
     Sub PlayAWave(ByVal Soundfile As String, Optional ByVal MaxLoops As Integer = 1)
         For i As Integer = 1 To MaxLoops
-            Call sndPlaySound(Soundfile, SND_ASYNC)
+            Call sndPlaySound(Soundfile, SND_SYNC)
         Next
     End Sub
 
