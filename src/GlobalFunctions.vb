@@ -24,13 +24,13 @@ Module GlobalFunctions
     End Sub
 
     Sub myLoadOptions()
-        Dim SettingsLogFile As New FileInfo(SETTINGSPATHNAME)
+        Dim SettingsFile As New FileInfo(SETTINGSPATHNAME)
         ' Reading into a separate dataset keeps the live one at its single row. Only the file's
         ' first row is used, and each missing field falls back to a default.
         Dim m_SETTINGSDATASETTEMP As New Settings
         Dim m_SETTINGSROW_TEMP As Settings.MainRow
 
-        If SettingsLogFile.Exists = True Then
+        If SettingsFile.Exists = True Then
             m_SETTINGSDATASETTEMP.ReadXml(SETTINGSPATHNAME, XmlReadMode.IgnoreSchema)
 
             If m_SETTINGSDATASETTEMP.Main.Rows.Count > 0 Then
