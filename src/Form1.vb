@@ -127,7 +127,6 @@ Partial Public Class Form1
     ' -- ' --
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim myFileDialog As New System.Windows.Forms.OpenFileDialog()
-        Dim strFile As String
 
         myFileDialog.InitialDirectory = "c:\"
         myFileDialog.Filter = "wav files (*.wav)|*.wav"
@@ -135,13 +134,12 @@ Partial Public Class Form1
         myFileDialog.RestoreDirectory = True
 
         If myFileDialog.ShowDialog() = DialogResult.OK Then
-            strFile = myFileDialog.FileName
-            StartHere.myMainForm.txtSoundLocation.Text = strFile
+            StartHere.myMainForm.txtSoundLocation.Text = myFileDialog.FileName
         End If
 
     End Sub
     ' -- ' --
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click   ' -- ' --
+    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         txtSoundLocation.Text = DEFAULTSOUNDLOCATION
     End Sub
 
